@@ -1,0 +1,5 @@
+Partial Public Class HintDialog
+	Public Sub New()
+		InitializeComponent()
+	End Sub
+End Class

@@ -1,0 +1,5 @@
+Partial Public Class esegg
+	Public Sub New()
+		InitializeComponent()
+	End Sub
+End Class
