@@ -1375,7 +1375,7 @@ Partial Public Class MainForm
 				End If
 			End Try
 			My.Computer.FileSystem.WriteAllBytes(tempfilename, Convert.FromBase64String(richTextBox1.Text), False)
-			ixnono.enc.DecryptFile(tempfilename, Base64SelectionForm._saveDecodeDialog.FileName, md5h, False)
+			ixnono.enc.DecryptFile(tempfilename, Base64SelectionForm._saveDecodeDialog.FileName, md5h, True)
 		ElseIf resultq = DialogResult.No Then
 			Try
 				My.Computer.FileSystem.WriteAllBytes(Base64SelectionForm._saveDecodeDialog.FileName, Convert.FromBase64String(richTextBox1.Text), False)
@@ -1454,7 +1454,7 @@ Partial Public Class MainForm
 				End If
 			End Try
 			My.Computer.FileSystem.WriteAllBytes(tempfilename, Convert.FromBase64String(My.Computer.Clipboard.GetText()), False)
-			ixnono.enc.DecryptFile(tempfilename, Base64SelectionForm._saveDecodeDialog.FileName, md5h, False)
+			ixnono.enc.DecryptFile(tempfilename, Base64SelectionForm._saveDecodeDialog.FileName, md5h, True)
 		ElseIf resultq = DialogResult.No Then
 			Try
 				My.Computer.FileSystem.WriteAllBytes(Base64SelectionForm._saveDecodeDialog.FileName, Convert.FromBase64String(My.Computer.Clipboard.GetText()), False)
