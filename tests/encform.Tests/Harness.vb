@@ -5,14 +5,20 @@
 Public Class Harness
 	Implements IDisposable
 
-	Public Main As encform.MainForm
-	Public ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "encform-" & Guid.NewGuid().ToString("N"))
+	Private m As encform.MainForm
+	Public Shared ReadOnly Dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "encform-" & Guid.NewGuid().ToString("N"))).FullName
 	Private ReadOnly thread As Threading.Thread
 	Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static
 
-	' Starts the program with args and waits for its main form; agree answers the licence agreement if it is asked.
+	' Starts the program with args, as its Main does, on fresh user settings.
 	Public Sub New(ParamArray args As String())
-		Directory.CreateDirectory(Dir)
+		Me.New(False, args)
+	End Sub
+
+	' keep: start on the user settings as they are (a test wrote some, or a former start left them).
+	Public Sub New(keep As Boolean, ParamArray args As String())
+		If Not keep Then Reset()
+		encform.MainForm._masterKeyIssued = False
 		thread = New Threading.Thread(Sub()
 										  Dim my As Type = GetType(encform.MainForm).Assembly.GetType("encform.My.MyProject")
 										  Dim app As Object = my.GetProperty("Application", Flags).GetValue(Nothing)
@@ -21,15 +27,28 @@ Public Class Harness
 		thread.SetApartmentState(Threading.ApartmentState.STA)
 		thread.IsBackground = True
 		thread.Start()
-		Wait(Function() Find(Of encform.MainForm)() IsNot Nothing, "the main form")
-		Main = Find(Of encform.MainForm)()
 	End Sub
 
-	' Waits until the start is complete, agreeing to the licence agreement when it is asked.
+	' Drops the user settings, as on a new account.
+	Public Shared Sub Reset()
+		Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\ixnono", False)
+	End Sub
+
+	' The program's main form, shown or hidden.
+	Public ReadOnly Property Main As encform.MainForm
+		Get
+			Wait(Function()
+					 m = Application.OpenForms.OfType(Of encform.MainForm)().FirstOrDefault()
+					 Return m IsNot Nothing AndAlso m.IsHandleCreated
+				 End Function, "the main form")
+			Return m
+		End Get
+	End Property
+
+	' Waits until the start is complete.
 	Public Function Started() As Harness
 		Wait(Function()
-				 Dim d As ixnono.mb.MessageDialog = Find(Of ixnono.mb.MessageDialog)()
-				 If d IsNot Nothing AndAlso d.messagetitle = "使用許諾契約" Then Press(d, "はい")
+				 Find(Of ixnono.mb.MessageDialog)()
 				 Return Status() = "Encform 起動完了"
 			 End Function, "Encform 起動完了")
 		Return Me
@@ -50,7 +69,7 @@ Public Class Harness
 	End Function
 
 	Public Sub SetText(value As String)
-		UI(Function() CType(Field("richTextBox1"), RichTextBox).Text = value)
+		Main.Invoke(New Action(Sub() CType(Field("richTextBox1"), RichTextBox).Text = value))
 	End Sub
 
 	' A field of MainForm, Private ones too; read it on the UI thread (inside UI) for controls.
@@ -59,10 +78,7 @@ Public Class Harness
 	End Function
 
 	Public Sub SetField(name As String, value As Object)
-		UI(Function()
-			   GetType(encform.MainForm).GetField(name, Flags).SetValue(Main, value)
-			   Return Nothing
-		   End Function)
+		Main.Invoke(New Action(Sub() GetType(encform.MainForm).GetField(name, Flags).SetValue(Main, value)))
 	End Sub
 
 	Public Function UI(f As Func(Of Object)) As Object
@@ -89,28 +105,58 @@ Public Class Harness
 		Main.EndInvoke(ar)
 	End Sub
 
-	Public Shared Function Find(Of T As Form)(Optional title As String = Nothing) As T
+	' Set to False to see the licence agreement; else it is agreed to (as a user would) whenever it shows.
+	Public Agreeing As Boolean = True
+	' Forms answered while they are still visible: not answered twice.
+	Private Shared ReadOnly answered As New HashSet(Of Form)
+
+	Public Function Find(Of T As Form)(Optional title As String = Nothing) As T
 		Try
-			Return Application.OpenForms.OfType(Of T)().LastOrDefault(Function(f) f.Visible AndAlso (title Is Nothing OrElse f.Text = title))
+			answered.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
+			If answered.Count > 0 Then Return Nothing
+			If Agreeing Then
+				Dim d As ixnono.mb.MessageDialog = Application.OpenForms.OfType(Of ixnono.mb.MessageDialog)().FirstOrDefault(Function(x) x.Visible AndAlso x.messagetitle = "使用許諾契約" AndAlso Not answered.Contains(x))
+				If d IsNot Nothing Then
+					answered.Add(d)
+					d.Invoke(New Action(Sub() Press(d, "はい")))
+				End If
+			End If
+			Return Application.OpenForms.OfType(Of T)().LastOrDefault(Function(f) f.Visible AndAlso Not answered.Contains(f) AndAlso (title Is Nothing OrElse f.Text = title))
 		Catch ex As InvalidOperationException
 			Return Nothing
 		End Try
 	End Function
 
-	' Waits for a visible form of type T (with that title, if given) and runs answer on it on its thread.
-	Public Function Answer(Of T As Form)(act As Action(Of T), Optional title As String = Nothing) As T
+	' Waits for a visible form of type T (with that title, if given) and runs act on it on its thread;
+	' wait is False where act opens another modal dialog.
+	Public Function Answer(Of T As Form)(act As Action(Of T), Optional title As String = Nothing, Optional wait As Boolean = True) As T
 		Dim f As T = Nothing
-		Wait(Function()
-				 f = Find(Of T)(title)
-				 Return f IsNot Nothing
-			 End Function, GetType(T).Name & " " & title)
-		f.Invoke(New Action(Sub() act(f)))
+		Harness.Wait(Function()
+						 f = Find(Of T)(title)
+						 Return f IsNot Nothing
+					 End Function, GetType(T).Name & " " & title)
+		If wait Then
+			' A dialog may be visible a moment before its Load has laid out its buttons: try again then.
+			Dim sw As Stopwatch = Stopwatch.StartNew()
+			Do
+				Try
+					f.Invoke(New Action(Sub() act(f)))
+					Exit Do
+				Catch ex As InvalidOperationException When sw.ElapsedMilliseconds < 5000
+					Threading.Thread.Sleep(100)
+				End Try
+			Loop
+			answered.Add(f)
+		Else
+			f.BeginInvoke(New Action(Sub() act(f)))
+		End If
 		Return f
 	End Function
 
-	' Answers a MessageDialog by pressing the button whose caption starts with button; returns its messagetitle.
+	' Answers a MessageDialog by pressing the button whose caption starts with button; returns its heading and message.
 	Public Function Reply(button As String) As String
-		Return Answer(Of ixnono.mb.MessageDialog)(Sub(d) Press(d, button)).messagetitle
+		Dim d As ixnono.mb.MessageDialog = Answer(Of ixnono.mb.MessageDialog)(Sub(x) Press(x, button))
+		Return (d.messagetitle & " " & d.message).Trim()
 	End Function
 
 	' Answers the password memory with 手入力, then the password box (passreq or passinput) with password.
@@ -125,9 +171,9 @@ Public Class Harness
 	' Answers Mono's file dialog titled title with path (and the filter, 1-based, where given).
 	Public Sub ChooseFile(title As String, path As String, Optional filter As Integer = 0)
 		Answer(Of Form)(Sub(f)
-							Dim boxes As List(Of ComboBox) = All(f).OfType(Of ComboBox)().ToList()
-							If filter > 0 Then boxes.Last(Function(c) c.Items.Count > 1).SelectedIndex = filter - 1
-							boxes.First(Function(c) c.Name = "fileNameComboBox").Text = path
+							Dim boxes As List(Of Control) = All(f).Where(Function(c) c.GetType() Is GetType(ComboBox)).ToList()
+							If filter > 0 Then CType(boxes(0), ComboBox).SelectedIndex = filter - 1
+							boxes(1).Text = path
 							Press(f, If(All(f).OfType(Of Button)().Any(Function(b) b.Text = "Open"), "Open", "Save"))
 						End Sub, title)
 	End Sub
@@ -148,26 +194,28 @@ Public Class Harness
 	Public Shared Sub Wait(done As Func(Of Boolean), what As String)
 		Dim sw As Stopwatch = Stopwatch.StartNew()
 		Do Until done()
-			If sw.ElapsedMilliseconds > 30000 Then Throw New TimeoutException("waited for " & what)
+			If sw.ElapsedMilliseconds > 20000 Then Throw New TimeoutException("waited for " & what & "; open: " & String.Join(", ", Application.OpenForms.OfType(Of Form)().Where(Function(f) f.Visible).Select(Function(f) f.Text & " " & TryCast(f, ixnono.mb.MessageDialog)?.message)))
 			Threading.Thread.Sleep(50)
 		Loop
 	End Sub
 
-	Public Function File(name As String, Optional content As String = Nothing) As String
+	Public Shared Function File(name As String, Optional content As String = Nothing) As String
 		Dim p As String = Path.Combine(Dir, name)
 		If content IsNot Nothing Then IO.File.WriteAllText(p, content)
 		Return p
 	End Function
 
-	' Ends the program: unsaved changes are dropped, the main form closes and its thread ends.
+	' Ends the program: unsaved changes are dropped and the main form closes; what a failed test left open is closed too.
 	Public Sub Dispose() Implements IDisposable.Dispose
-		If thread.IsAlive AndAlso Not Main.IsDisposed Then
+		Dim sw As Stopwatch = Stopwatch.StartNew()
+		If m IsNot Nothing AndAlso Not m.IsDisposed AndAlso thread.IsAlive Then SetField("nosave", False)
+		Do While thread.IsAlive AndAlso sw.ElapsedMilliseconds < 20000
+			Dim f As Form = Application.OpenForms.OfType(Of Form)().LastOrDefault(Function(x) x.Visible)
 			Try
-				SetField("nosave", False)
-				Main.BeginInvoke(New Action(AddressOf Main.Close))
-			Catch ex As ObjectDisposedException
+				If f IsNot Nothing Then f.BeginInvoke(New Action(AddressOf f.Close))
+			Catch ex As Exception When TypeOf ex Is ObjectDisposedException OrElse TypeOf ex Is InvalidOperationException
 			End Try
-		End If
-		thread.Join(15000)
+			thread.Join(500)
+		Loop
 	End Sub
 End Class

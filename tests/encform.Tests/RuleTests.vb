@@ -1,0 +1,109 @@
+' The rules the jobs rest on: password retries, old formats, the password memory, the licence on the command line.
+Public Class RuleTests
+	Const OpenTitle As String = "テキストファイルを開く(O)..."
+
+	<Fact>
+	Public Sub WrongPasswordsAreRetriedOnlyAsOftenAsTheCodeAllows()
+		Using h As New Harness()
+			h.Started()
+			Dim aet As String = JobTests.Encrypt("locked.aet", "locked", "pw")
+			Dim ar As IAsyncResult = h.Click("テキストファイルToolStripMenuItem")
+			h.ChooseFile(OpenTitle, aet, 2)
+			For i As Integer = 1 To 3
+				h.Password(Of encform.passreq)("bad")
+				Assert.StartsWith("パスワードが違います", h.Reply("OK"))
+			Next
+			h.Finish(ar)
+			Assert.Equal("", h.Text())
+
+			Dim dst As String = Harness.File("locked.out")
+			ar = h.Click("暗号化するファイルToolStripMenuItem")
+			h.ChooseFile("開く", aet, 2)
+			h.ChooseFile(aet & "の復号化", dst, 2)
+			For i As Integer = 1 To 3
+				h.Password(Of encform.passreq)("bad")
+				Assert.StartsWith("パスワードが違います", h.Reply("OK"))
+			Next
+			h.Finish(ar)
+			Assert.Equal("パスワードを規定回数間違えたため処理を中止しました。", h.Status())
+
+			h.SetText(Convert.ToBase64String(File.ReadAllBytes(aet)))
+			ar = h.Click("ドキュメントボックスToolStripMenuItem")
+			h.ChooseFile("デコードしたデータの保存先", dst)
+			h.Answer(Of encform.Base64SelectionForm)(Sub(f) Harness.Press(f, "暗号化Base64"))
+			For i As Integer = 1 To 3
+				h.Password(Of encform.passreq)("bad")
+				Assert.StartsWith("パスワードが違います", h.Reply("OK"))
+			Next
+			h.Finish(ar)
+			Assert.Equal("パスワードを規定回数間違えたため処理を中止しました。", h.Status())
+			Assert.False(File.Exists(dst))
+		End Using
+	End Sub
+
+	<Fact>
+	Public Sub OldFormatFilesOpenDecryptAndAreSavedThroughSaveAs()
+		Using h As New Harness()
+			h.Started()
+			Dim etx As String = JobTests.Encrypt("old.etx", "old text", "pw", False)
+			Dim ar As IAsyncResult = h.Click("テキストファイルToolStripMenuItem")
+			h.ChooseFile(OpenTitle, etx, 3)
+			h.Password(Of encform.passreq)("pw")
+			h.Finish(ar)
+			Assert.Equal("old text", h.Text())
+			Dim aet As String = Harness.File("new.aet")
+			ar = h.Click("上書き保存SToolStripMenuItem")
+			h.ChooseFile("保存", aet, 2)
+			h.Finish(ar)
+			Assert.Equal("old text", JobTests.Decrypt(aet, "pw"))
+
+			Dim bne As String = JobTests.Encrypt("old.bne", "old bytes", "pw", False)
+			Dim dst As String = Harness.File("old.out")
+			ar = h.Click("暗号化するファイルToolStripMenuItem")
+			h.ChooseFile("開く", bne, 3)
+			h.ChooseFile(bne & "の復号化", dst, 2)
+			h.Password(Of encform.passreq)("pw")
+			Assert.StartsWith("複合化が完了しました", h.Reply("OK"))
+			h.Finish(ar)
+			Assert.Equal("old bytes", File.ReadAllText(dst))
+		End Using
+	End Sub
+
+	<Fact>
+	Public Sub PasswordMemoryLogsOutAfterLotimeAndRefusesAWrongMasterKey()
+		Using h As New Harness()
+			h.Started()
+			h.SetField("lotime", 1)
+			Dim aet As String = JobTests.Encrypt("master.aet", "x", "pw")
+			Dim ar As IAsyncResult = h.Click("テキストファイルToolStripMenuItem")
+			h.ChooseFile(OpenTitle, aet, 2)
+			h.Answer(Of encform.kioku)(Sub(k) Harness.Press(k, "記憶"), wait:=False)
+			For Each key As String In {"master", "pw"}
+				h.Answer(Of encform.passinput)(Sub(p)
+												   Harness.Fill(p, "textBox1", key)
+												   Harness.Press(p, "OK")
+											   End Sub)
+			Next
+			Harness.Wait(Function() Not encform.MainForm._masterKeyIssued, "the logout")
+			Assert.StartsWith("タイマーによってログアウトしました。", h.Status())
+			h.Answer(Of encform.kioku)(Sub(k) Harness.Press(k, "使用"), wait:=False)
+			h.Answer(Of encform.passinput)(Sub(p)
+											   Harness.Fill(p, "textBox1", "wrong")
+											   Harness.Press(p, "OK")
+										   End Sub)
+			Assert.StartsWith("マスターキーが違います", h.Reply("OK"))
+			h.Answer(Of encform.kioku)(Sub(k) Harness.Press(k, "中止"))
+			h.Finish(ar)
+			Assert.Equal("", h.Text())
+		End Using
+	End Sub
+
+	<Fact>
+	Public Sub UninstallFromTheCommandLineAsksForTheLicenceAndEnds()
+		Using h As New Harness("-uninstall")
+			h.Answer(Of ixnono.sy.regwid)(Sub(f) Harness.Press(f, "閉じる"))
+			Assert.StartsWith("認証が必要", h.Reply("OK"))
+			Assert.True(h.Ended)
+		End Using
+	End Sub
+End Class
