@@ -379,14 +379,12 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job23_CommandLineFileIsEncryptedThenTheProgramEnds()
-		Dim src As String = Harness.File("cmd.dat", "command line")
-		Using h2 As New Harness(src)
-			h2.ChooseFile(src & "の暗号化", src & ".aen", 1)
-			h2.Password(Of encform.passinput)("pw")
-			Assert.StartsWith("暗号化が完了しました", h2.Reply("OK"))
-			Assert.True(h2.Ended)
-			Assert.Equal("command line", Decrypt(src & ".aen", "pw"))
+	Public Sub Job23_CommandLineOpensAnEncryptedText()
+		Dim aet As String = Encrypt("cmd.aet", "command line", "pw")
+		Using h As New Harness(aet)
+			h.Password(Of encform.passreq)("pw")
+			h.Started()
+			Assert.Equal("command line", h.Text())
 		End Using
 	End Sub
 

@@ -99,6 +99,18 @@ Public Class RuleTests
 	End Sub
 
 	<Fact>
+	Public Sub CommandLineEncryptsAnyOtherFileThenTheProgramEnds()
+		Dim src As String = Harness.File("cmd.dat", "command line")
+		Using h As New Harness(src)
+			h.ChooseFile(src & "の暗号化", src & ".aen", 1)
+			h.Password(Of encform.passinput)("pw")
+			Assert.StartsWith("暗号化が完了しました", h.Reply("OK"))
+			Assert.True(h.Ended)
+			Assert.Equal("command line", JobTests.Decrypt(src & ".aen", "pw"))
+		End Using
+	End Sub
+
+	<Fact>
 	Public Sub UninstallFromTheCommandLineAsksForTheLicenceAndEnds()
 		Using h As New Harness("-uninstall")
 			h.Answer(Of ixnono.sy.regwid)(Sub(f) Harness.Press(f, "閉じる"))
