@@ -115,13 +115,13 @@ Public Class Harness
 			answered.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
 			If answered.Count > 0 Then Return Nothing
 			If Agreeing Then
-				Dim d As ixnono.mb.MessageDialog = Application.OpenForms.OfType(Of ixnono.mb.MessageDialog)().FirstOrDefault(Function(x) x.Visible AndAlso x.messagetitle = "使用許諾契約" AndAlso Not answered.Contains(x))
+				Dim d As ixnono.mb.MessageDialog = Application.OpenForms.OfType(Of ixnono.mb.MessageDialog)().FirstOrDefault(Function(x) x.Visible AndAlso x.IsHandleCreated AndAlso x.messagetitle = "使用許諾契約" AndAlso Not answered.Contains(x))
 				If d IsNot Nothing Then
 					answered.Add(d)
 					d.Invoke(New Action(Sub() Press(d, "はい")))
 				End If
 			End If
-			Return Application.OpenForms.OfType(Of T)().LastOrDefault(Function(f) f.Visible AndAlso Not answered.Contains(f) AndAlso (title Is Nothing OrElse f.Text = title))
+			Return Application.OpenForms.OfType(Of T)().LastOrDefault(Function(f) f.Visible AndAlso f.IsHandleCreated AndAlso Not answered.Contains(f) AndAlso (title Is Nothing OrElse f.Text = title))
 		Catch ex As InvalidOperationException
 			Return Nothing
 		End Try

@@ -2,6 +2,13 @@
 Public Class RuleTests
 	Const OpenTitle As String = "テキストファイルを開く(O)..."
 
+	Private Shared Sub RefusedThrice(h As Harness)
+		For i As Integer = 1 To 3
+			h.Password(Of encform.passreq)("bad")
+			Assert.StartsWith("パスワードが違います", h.Reply("OK"))
+		Next
+	End Sub
+
 	<Fact>
 	Public Sub WrongPasswordsAreRetriedOnlyAsOftenAsTheCodeAllows()
 		Using h As New Harness()
@@ -9,10 +16,7 @@ Public Class RuleTests
 			Dim aet As String = JobTests.Encrypt("locked.aet", "locked", "pw")
 			Dim ar As IAsyncResult = h.Click("テキストファイルToolStripMenuItem")
 			h.ChooseFile(OpenTitle, aet, 2)
-			For i As Integer = 1 To 3
-				h.Password(Of encform.passreq)("bad")
-				Assert.StartsWith("パスワードが違います", h.Reply("OK"))
-			Next
+			RefusedThrice(h)
 			h.Finish(ar)
 			Assert.Equal("", h.Text())
 
@@ -20,10 +24,7 @@ Public Class RuleTests
 			ar = h.Click("暗号化するファイルToolStripMenuItem")
 			h.ChooseFile("開く", aet, 2)
 			h.ChooseFile(aet & "の復号化", dst, 2)
-			For i As Integer = 1 To 3
-				h.Password(Of encform.passreq)("bad")
-				Assert.StartsWith("パスワードが違います", h.Reply("OK"))
-			Next
+			RefusedThrice(h)
 			h.Finish(ar)
 			Assert.Equal("パスワードを規定回数間違えたため処理を中止しました。", h.Status())
 
@@ -31,10 +32,7 @@ Public Class RuleTests
 			ar = h.Click("ドキュメントボックスToolStripMenuItem")
 			h.ChooseFile("デコードしたデータの保存先", dst)
 			h.Answer(Of encform.Base64SelectionForm)(Sub(f) Harness.Press(f, "暗号化Base64"))
-			For i As Integer = 1 To 3
-				h.Password(Of encform.passreq)("bad")
-				Assert.StartsWith("パスワードが違います", h.Reply("OK"))
-			Next
+			RefusedThrice(h)
 			h.Finish(ar)
 			Assert.Equal("パスワードを規定回数間違えたため処理を中止しました。", h.Status())
 			Assert.False(File.Exists(dst))
