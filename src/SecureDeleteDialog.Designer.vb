@@ -44,7 +44,7 @@ Partial Class SecureDeleteDialog
 		'
 		Me.label1.Location = New System.Drawing.Point(12, 9)
 		Me.label1.Name = "label1"
-		Me.label1.Size = New System.Drawing.Size(300, 12)
+		Me.label1.Size = New System.Drawing.Size(300, 16)
 		Me.label1.Text = "完全削除するファイル"
 		'
 		'textBox1
@@ -67,7 +67,7 @@ Partial Class SecureDeleteDialog
 		'
 		Me.label2.Location = New System.Drawing.Point(12, 58)
 		Me.label2.Name = "label2"
-		Me.label2.Size = New System.Drawing.Size(200, 12)
+		Me.label2.Size = New System.Drawing.Size(200, 16)
 		Me.label2.Text = "ランダム書き込み回数"
 		'
 		'rka
@@ -81,7 +81,7 @@ Partial Class SecureDeleteDialog
 		'
 		Me.label3.Location = New System.Drawing.Point(12, 83)
 		Me.label3.Name = "label3"
-		Me.label3.Size = New System.Drawing.Size(200, 12)
+		Me.label3.Size = New System.Drawing.Size(200, 16)
 		Me.label3.Text = "0書き込み回数"
 		'
 		'zka

@@ -28,7 +28,7 @@ Partial Class autogen
 		'
 		Me.label1.Location = New System.Drawing.Point(12, 14)
 		Me.label1.Name = "label1"
-		Me.label1.Size = New System.Drawing.Size(60, 12)
+		Me.label1.Size = New System.Drawing.Size(60, 16)
 		Me.label1.Text = "長さ"
 		'
 		'numericUpDown1

@@ -66,7 +66,7 @@ Partial Class opt
 		'
 		Me.label1.Location = New System.Drawing.Point(12, 16)
 		Me.label1.Name = "label1"
-		Me.label1.Size = New System.Drawing.Size(200, 12)
+		Me.label1.Size = New System.Drawing.Size(200, 16)
 		Me.label1.Text = "テーマ"
 		'
 		'Th
@@ -82,7 +82,7 @@ Partial Class opt
 		'
 		Me.label2.Location = New System.Drawing.Point(12, 43)
 		Me.label2.Name = "label2"
-		Me.label2.Size = New System.Drawing.Size(200, 12)
+		Me.label2.Size = New System.Drawing.Size(200, 16)
 		Me.label2.Text = "自動バックアップの間隔 (ミリ秒、0で無効)"
 		'
 		'bkan
@@ -97,7 +97,7 @@ Partial Class opt
 		'
 		Me.label3.Location = New System.Drawing.Point(12, 70)
 		Me.label3.Name = "label3"
-		Me.label3.Size = New System.Drawing.Size(200, 12)
+		Me.label3.Size = New System.Drawing.Size(200, 16)
 		Me.label3.Text = "完全削除のランダム書き込み回数"
 		'
 		'rndw
@@ -112,7 +112,7 @@ Partial Class opt
 		'
 		Me.label4.Location = New System.Drawing.Point(12, 97)
 		Me.label4.Name = "label4"
-		Me.label4.Size = New System.Drawing.Size(200, 12)
+		Me.label4.Size = New System.Drawing.Size(200, 16)
 		Me.label4.Text = "完全削除の0書き込み回数"
 		'
 		'zerw
@@ -127,7 +127,7 @@ Partial Class opt
 		'
 		Me.label5.Location = New System.Drawing.Point(12, 124)
 		Me.label5.Name = "label5"
-		Me.label5.Size = New System.Drawing.Size(200, 12)
+		Me.label5.Size = New System.Drawing.Size(200, 16)
 		Me.label5.Text = "自動ログアウトまでの時間 (秒)"
 		'
 		'lotime
@@ -143,7 +143,7 @@ Partial Class opt
 		'
 		Me.label6.Location = New System.Drawing.Point(12, 151)
 		Me.label6.Name = "label6"
-		Me.label6.Size = New System.Drawing.Size(200, 12)
+		Me.label6.Size = New System.Drawing.Size(200, 16)
 		Me.label6.Text = "フォント名"
 		'
 		'FontName
@@ -157,7 +157,7 @@ Partial Class opt
 		'
 		Me.label7.Location = New System.Drawing.Point(12, 178)
 		Me.label7.Name = "label7"
-		Me.label7.Size = New System.Drawing.Size(200, 12)
+		Me.label7.Size = New System.Drawing.Size(200, 16)
 		Me.label7.Text = "フォントサイズ"
 		'
 		'FontSize
@@ -174,7 +174,7 @@ Partial Class opt
 		'
 		Me.label8.Location = New System.Drawing.Point(12, 205)
 		Me.label8.Name = "label8"
-		Me.label8.Size = New System.Drawing.Size(200, 12)
+		Me.label8.Size = New System.Drawing.Size(200, 16)
 		Me.label8.Text = "メニューの効果"
 		'
 		'AKouka

@@ -142,7 +142,7 @@ Public Class Harness
 				Try
 					f.Invoke(New Action(Sub() act(f)))
 					Exit Do
-				Catch ex As InvalidOperationException When sw.ElapsedMilliseconds < 5000
+				Catch ex As Exception When sw.ElapsedMilliseconds < 5000 AndAlso f.Visible AndAlso f.IsHandleCreated
 					Threading.Thread.Sleep(100)
 				End Try
 			Loop
