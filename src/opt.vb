@@ -20,22 +20,24 @@ Partial Public Class opt
 			Return
 		End If
 		Dim p As String = "Software\ixnono\encform"
+		' As LoadSettings reads them: the user's value, else the machine-wide one, else the default.
+		Dim v As Func(Of String, Object, String) = Function(n, d) ixnono.regtool.strregread(p, n, My.Forms.MainForm._registration.rl(p, n, d, False, False))
 		Dim reg As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.CreateSubKey("Software\commons\common")
 		Me.Th.SelectedIndex = reg.GetValue("Th", 0)
 		reg.Close()
-		Me.abak.Checked = ixnono.regtool.strregread(p, "abak", "True")
-		Me.bkan.Value = ixnono.regtool.strregread(p, "bkan", "0")
-		Me.rndw.Value = ixnono.regtool.strregread(p, "rndw", "1")
-		Me.zerw.Value = ixnono.regtool.strregread(p, "zerw", "1")
-		Me.lotime.Value = ixnono.regtool.strregread(p, "lotime", "60")
-		Me.useDO.Checked = ixnono.regtool.strregread(p, "useDO", "True")
-		Me.FontName.Text = ixnono.regtool.strregread(p, "FontName", My.Forms.MainForm._editorFont.Name)
-		Me.FontSize.Value = ixnono.regtool.strregread(p, "FontSize", My.Forms.MainForm._editorFont.Size)
-		Me.useAn.Checked = ixnono.regtool.strregread(p, "useAn", "True")
-		Me.AKouka.SelectedIndex = ixnono.regtool.strregread(p, "AKouka", "0")
-		Me.useN.Checked = ixnono.regtool.strregread(p, "useN", "False")
-		Me.edB.Checked = ixnono.regtool.strregread(p, "edB", "False")
-		Me.alon.Checked = ixnono.regtool.strregread(p, "alon", "False")
+		Me.abak.Checked = v("abak", "True")
+		Me.bkan.Value = v("bkan", "0")
+		Me.rndw.Value = v("rndw", "1")
+		Me.zerw.Value = v("zerw", "1")
+		Me.lotime.Value = v("lotime", "60")
+		Me.useDO.Checked = v("useDO", "True")
+		Me.FontName.Text = v("FontName", My.Forms.MainForm._editorFont.Name)
+		Me.FontSize.Value = v("FontSize", My.Forms.MainForm._editorFont.Size)
+		Me.useAn.Checked = v("useAn", "True")
+		Me.AKouka.SelectedIndex = v("AKouka", "0")
+		Me.useN.Checked = v("useN", "False")
+		Me.edB.Checked = v("edB", "False")
+		Me.alon.Checked = v("alon", "False")
 	End Sub
 
 	Sub Button1Click(ByVal sender As Object, ByVal e As System.EventArgs)
