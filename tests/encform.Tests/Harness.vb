@@ -69,7 +69,10 @@ Public Class Harness
 	End Function
 
 	Public Sub SetText(value As String)
-		Main.Invoke(New Action(Sub() CType(Field("richTextBox1"), RichTextBox).Text = value))
+		UI(Function()
+			   CType(Field("richTextBox1"), RichTextBox).Text = value
+			   Return Nothing
+		   End Function)
 	End Sub
 
 	' A field of MainForm, Private ones too; read it on the UI thread (inside UI) for controls.
@@ -78,11 +81,16 @@ Public Class Harness
 	End Function
 
 	Public Sub SetField(name As String, value As Object)
-		Main.Invoke(New Action(Sub() GetType(encform.MainForm).GetField(name, Flags).SetValue(Main, value)))
+		UI(Function()
+			   GetType(encform.MainForm).GetField(name, Flags).SetValue(Main, value)
+			   Return Nothing
+		   End Function)
 	End Sub
 
+	' Runs f on the program's thread and waits for it. (Mono's Invoke may run it on the calling thread while the
+	' window is being created; BeginInvoke always posts to the window's own thread.)
 	Public Function UI(f As Func(Of Object)) As Object
-		Return Main.Invoke(f)
+		Return Main.EndInvoke(Main.BeginInvoke(f))
 	End Function
 
 	' Calls a method of MainForm on the UI thread and waits for it.
@@ -118,7 +126,7 @@ Public Class Harness
 				Dim d As ixnono.mb.MessageDialog = Application.OpenForms.OfType(Of ixnono.mb.MessageDialog)().FirstOrDefault(Function(x) x.Visible AndAlso x.IsHandleCreated AndAlso x.messagetitle = "使用許諾契約" AndAlso Not answered.Contains(x))
 				If d IsNot Nothing Then
 					answered.Add(d)
-					d.Invoke(New Action(Sub() Press(d, "はい")))
+					d.BeginInvoke(New Action(Sub() Press(d, "はい")))
 				End If
 			End If
 			Return Application.OpenForms.OfType(Of T)().LastOrDefault(Function(f) f.Visible AndAlso f.IsHandleCreated AndAlso Not answered.Contains(f) AndAlso (title Is Nothing OrElse f.Text = title))
@@ -140,7 +148,7 @@ Public Class Harness
 			Dim sw As Stopwatch = Stopwatch.StartNew()
 			Do
 				Try
-					f.Invoke(New Action(Sub() act(f)))
+					f.EndInvoke(f.BeginInvoke(New Action(Sub() act(f))))
 					Exit Do
 				Catch ex As Exception When sw.ElapsedMilliseconds < 5000 AndAlso f.Visible AndAlso f.IsHandleCreated
 					Threading.Thread.Sleep(100)
