@@ -401,6 +401,7 @@ Partial Public Class MainForm
 				fname(textopen.FileName)
 				Untl = False
 				nosave = False
+				encop = False
 				tl.Text &= "完了"
 			Catch ex As System.ArgumentException
 				nobackup = False

@@ -68,6 +68,24 @@ Public Class RuleTests
 	End Sub
 
 	<Fact>
+	Public Sub PlainTextOpenedAfterAnEncryptedOneIsSavedPlain()
+		Using h As New Harness()
+			h.Started()
+			Dim ar As IAsyncResult = h.Click("テキストファイルToolStripMenuItem")
+			h.ChooseFile(OpenTitle, JobTests.Encrypt("first.aet", "first", "pw"), 2)
+			h.Password(Of encform.passreq)("pw")
+			h.Finish(ar)
+			Dim txt As String = Harness.File("second.txt", "second")
+			ar = h.Click("テキストファイルToolStripMenuItem")
+			h.ChooseFile(OpenTitle, txt, 1)
+			h.Finish(ar)
+			h.SetText("changed")
+			h.Finish(h.Click("上書き保存SToolStripMenuItem"))
+			Assert.Equal("changed", File.ReadAllText(txt))
+		End Using
+	End Sub
+
+	<Fact>
 	Public Sub PasswordMemoryLogsOutAfterLotimeAndRefusesAWrongMasterKey()
 		Using h As New Harness()
 			h.Started()
