@@ -925,6 +925,7 @@ Partial Public Class MainForm
 		tm.Enabled = False
 		If _registration.lidou() = False Then
 			Application.Exit()
+			Return
 		End If
 		tl.Text &= "完了"
 		statusStrip1.Update()
@@ -953,6 +954,7 @@ Partial Public Class MainForm
 				End If
 			End If
 			Application.Exit()
+			Return
 		End If
 		tl.Text &= "完了"
 		statusStrip1.Update()
@@ -1010,6 +1012,7 @@ Partial Public Class MainForm
 			If notfile = True Or decfilee = True And DOng = True Then
 				tloadok = False
 				Application.Exit()
+				Return
 			End If
 		End If
 		If decfilee = False Then

@@ -115,7 +115,7 @@ Public Class RuleTests
 	End Sub
 
 	<Fact>
-	Public Sub CommandLineEncryptsAnyOtherFileThenTheProgramEnds()
+	Public Sub CommandLineEncryptsAnyOtherFileThenTheProgramEndsWithNoCrashBackup()
 		Dim src As String = Harness.File("cmd.dat", "command line")
 		Using h As New Harness(src)
 			h.ChooseFile(src & "の暗号化", src & ".aen", 1)
@@ -123,6 +123,7 @@ Public Class RuleTests
 			Assert.StartsWith("暗号化が完了しました", h.Reply("OK"))
 			Assert.True(h.Ended)
 			Assert.Equal("command line", JobTests.Decrypt(src & ".aen", "pw"))
+			Assert.Equal("", ixnono.regtool.strregread("Software\ixnono\encform", "rest", ""))
 		End Using
 	End Sub
 
