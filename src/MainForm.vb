@@ -347,6 +347,7 @@ Partial Public Class MainForm
 			Dim rt As DialogResult = checksave.showdialog
 			If rt = DialogResult.Yes Then
 				Call SaveDocument(True)
+				checkseve = nosave
 			ElseIf rt = DialogResult.Cancel Then
 				checkseve = True
 			End If
