@@ -648,7 +648,12 @@ Partial Public Class MainForm
 		If rgsitem = Nothing Then
 			Return Nothing
 		Else
-			Dim enckey As String = ixnono.enc.DecryptString(rgsitem, "Microsoft.Win32.RegistryKey", False)
+			Dim enckey As String
+			Try
+				enckey = System.Text.Encoding.UTF8.GetString(System.Security.Cryptography.ProtectedData.Unprotect(Convert.FromBase64String(rgsitem), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser))
+			Catch ex As System.Security.Cryptography.CryptographicException
+				enckey = ixnono.enc.DecryptString(rgsitem, "Microsoft.Win32.RegistryKey", False)
+			End Try
 			If ismd5 = True And retmd5 = False Then
 				Return Nothing
 			ElseIf ismd5 = True And retmd5 = True Or ismd5 = False And retmd5 = False Then
@@ -663,7 +668,7 @@ Partial Public Class MainForm
 	Sub PasswordMemoryWrite(ByVal no As String, ByVal key As String, Optional ByVal MD5Key As Boolean = False)
 		Dim reg2 As Microsoft.Win32.RegistryKey
 		reg2 = My.Computer.Registry.CurrentUser.CreateSubKey("Software\ixnono\enctools\memory")
-		Dim enckey As String = ixnono.enc.EncryptString(key, "Microsoft.Win32.RegistryKey", False)
+		Dim enckey As String = Convert.ToBase64String(System.Security.Cryptography.ProtectedData.Protect(System.Text.Encoding.UTF8.GetBytes(key), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser))
 		reg2.SetValue(no & "key", enckey)
 		reg2.SetValue(no & "enc", MD5Key)
 		reg2.Close()
@@ -1032,7 +1037,7 @@ Partial Public Class MainForm
 		statusStrip1.Update()
 		bakupproed = True
 		If ixnono.regtool.strregread("Software\ixnono\encform", "rest", _registration.rl("Software\ixnono\encform", "rest", "", False, False)) <> "" Then
-			restpw = ixnono.regtool.strregread("Software\ixnono\encform", "repw", _registration.rl("Software\ixnono\encform", "repw", "", False, False))
+			restpw = System.Text.Encoding.UTF8.GetString(System.Security.Cryptography.ProtectedData.Unprotect(Convert.FromBase64String(ixnono.regtool.strregread("Software\ixnono\encform", "repw", _registration.rl("Software\ixnono\encform", "repw", "", False, False))), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser))
 			Dim restonly As Boolean = ixnono.regtool.strregread("Software\ixnono\encform", "krest", _registration.rl("Software\ixnono\encform", "krest", False, False, False))
 			tl.Text &= "完了"
 			statusStrip1.Update()
@@ -1052,7 +1057,7 @@ Partial Public Class MainForm
 			For i As Integer = 0 To 16
 				rd.GetBytes(rb)
 				restpw &= list.Substring(CInt(BitConverter.ToUInt32(rb, 0) Mod CUInt(list.Length - 1)), 1)
-				ixnono.regtool.strregset("Software\ixnono\encform", "repw", restpw)
+				ixnono.regtool.strregset("Software\ixnono\encform", "repw", Convert.ToBase64String(System.Security.Cryptography.ProtectedData.Protect(System.Text.Encoding.UTF8.GetBytes(restpw), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser)))
 			Next
 		End If
 		abt.Enabled = bt

@@ -364,6 +364,10 @@ Public Class JobTests
 			h.Answer(Of encform.kioku)(Sub(k) Harness.Press(k, "使用"))
 			h.Finish(ar)
 			Assert.Equal("覚えた", h.Text())
+			For Each no As String In {"1", "master"}
+				Dim stored As String = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\ixnono\enctools\memory").GetValue(no & "key")
+				Assert.Throws(Of Security.Cryptography.CryptographicException)(Sub() ixnono.enc.DecryptString(stored, "Microsoft.Win32.RegistryKey", False))
+			Next
 		End Using
 	End Sub
 
@@ -376,6 +380,8 @@ Public Class JobTests
 			Assert.Equal("エラーが発生しました boom", h.Reply("終了"))
 			h.Finish(ar)
 		End Using
+		Dim rest As String = ixnono.regtool.strregread("Software\ixnono\encform", "rest", "")
+		Assert.Throws(Of Security.Cryptography.CryptographicException)(Sub() ixnono.enc.DecryptFile(rest, Harness.File("rest.check"), ixnono.regtool.strregread("Software\ixnono\encform", "repw", ""), True))
 		Using h As New Harness(True)
 			Assert.StartsWith("バックアップから復元しますか", h.Reply("はい"))
 			h.Started()
