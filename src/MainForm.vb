@@ -2016,6 +2016,8 @@ Partial Public Class MainForm
 		If CType(sender, ToolStripDropDownItem).DropDown.Created = False Then
 			CType(sender, ToolStripDropDownItem).DropDown.CreateControl()
 		End If
+		RemoveHandler CType(sender, ToolStripDropDownItem).DropDown.Opening, AddressOf OpenMenu2
+		RemoveHandler CType(sender, ToolStripDropDownItem).DropDown.Opening, AddressOf OpenMenu
 		If useN Then
 			AddHandler CType(sender, ToolStripDropDownItem).DropDown.Opening, AddressOf OpenMenu2
 		Else
@@ -2027,6 +2029,8 @@ Partial Public Class MainForm
 		If CType(sender, ToolStripDropDownItem).DropDown.Created = False Then
 			CType(sender, ToolStripDropDownItem).DropDown.CreateControl()
 		End If
+		RemoveHandler CType(sender, ToolStripDropDownItem).DropDown.Opening, AddressOf OpenMenu2
+		RemoveHandler CType(sender, ToolStripDropDownItem).DropDown.Opening, AddressOf OpenMenu
 		If useN Then
 			AddHandler CType(sender, ToolStripDropDownItem).DropDown.Opening, AddressOf OpenMenu2
 		Else

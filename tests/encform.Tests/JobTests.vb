@@ -286,6 +286,17 @@ Public Class JobTests
 			h.Finish(ar)
 			Assert.Equal(14.0!, h.UI(Function() CType(h.Field("richTextBox1"), RichTextBox).Font.Size))
 			Assert.Equal(30, h.Field("lotime"))
+			' Each opening of a menu leaves one menu-animation handler on it, not one more each time.
+			Dim menu As ToolStripMenuItem = CType(h.Field("ファイルFToolStripMenuItem"), ToolStripMenuItem)
+			For i As Integer = 1 To 2
+				h.UI(Function()
+						 menu.ShowDropDown()
+						 menu.HideDropDown()
+						 Return Nothing
+					 End Function)
+			Next
+			Dim handlers As ComponentModel.EventHandlerList = GetType(ComponentModel.Component).GetProperty("Events", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(menu.DropDown)
+			Assert.Single(handlers(GetType(ToolStripDropDown).GetField("OpeningEvent", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)).GetInvocationList())
 		End Using
 		Using h As New Harness(True)
 			h.Started()
