@@ -725,6 +725,7 @@ Partial Public Class MainForm
 			reg = My.Computer.Registry.CurrentUser.OpenSubKey("Software\commons\common", False)
 		End If
 		Dim vsb As Integer = reg.GetValue("Th", 0)
+		reg.Close()
 		Select Case vsb
 			Case 0
 				System.Windows.Forms.ToolStripManager.RenderMode = ToolStripManagerRenderMode.Professional
@@ -1049,6 +1050,8 @@ Partial Public Class MainForm
 				richTextBox1.LoadFile(tempfilename)
 				ixnono.regtool.strregset("Software\ixnono\encform", "krest", False)
 			End If
+			alldelete(ixnono.regtool.strregread("Software\ixnono\encform", "rest", _registration.rl("Software\ixnono\encform", "rest", "", False, False)), rk, zk)
+			ixnono.regtool.strregset("Software\ixnono\encform", "rest", "")
 		Else
 			tl.Text = "バックアップファイルを保護するための秘密鍵を作成しています..."
 			statusStrip1.Update()
@@ -1137,6 +1140,7 @@ Partial Public Class MainForm
 				ixnono.enc.DecryptFile(file, DOtf, DOpass, True)
 				DOp = System.Diagnostics.Process.Start(DOtf)
 				DOp.EnableRaisingEvents = True
+				DOp.SynchronizingObject = Me
 				AddHandler DOp.Exited, AddressOf DOend
 			Catch ex As System.Security.Cryptography.CryptographicException
 				ixnono.mb.sharedclass.msgboxex("パスワードが違います", "ファイルを複合化できませんでした。パスワードが間違っているか、ファイルが壊れています。", file & "の複合化 - エラー", MessageBoxIcon.Error)
