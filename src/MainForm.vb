@@ -650,7 +650,7 @@ Partial Public Class MainForm
 		Else
 			Dim enckey As String
 			Try
-				enckey = System.Text.Encoding.UTF8.GetString(System.Security.Cryptography.ProtectedData.Unprotect(Convert.FromBase64String(rgsitem), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser))
+				enckey = unprotectkey(rgsitem)
 			Catch ex As System.Security.Cryptography.CryptographicException
 				enckey = ixnono.enc.DecryptString(rgsitem, "Microsoft.Win32.RegistryKey", False)
 			End Try
@@ -668,11 +668,19 @@ Partial Public Class MainForm
 	Sub PasswordMemoryWrite(ByVal no As String, ByVal key As String, Optional ByVal MD5Key As Boolean = False)
 		Dim reg2 As Microsoft.Win32.RegistryKey
 		reg2 = My.Computer.Registry.CurrentUser.CreateSubKey("Software\ixnono\enctools\memory")
-		Dim enckey As String = Convert.ToBase64String(System.Security.Cryptography.ProtectedData.Protect(System.Text.Encoding.UTF8.GetBytes(key), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser))
+		Dim enckey As String = protectkey(key)
 		reg2.SetValue(no & "key", enckey)
 		reg2.SetValue(no & "enc", MD5Key)
 		reg2.Close()
 	End Sub
+
+	Function protectkey(ByVal key As String) As String
+		Return Convert.ToBase64String(System.Security.Cryptography.ProtectedData.Protect(System.Text.Encoding.UTF8.GetBytes(key), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser))
+	End Function
+
+	Function unprotectkey(ByVal data As String) As String
+		Return System.Text.Encoding.UTF8.GetString(System.Security.Cryptography.ProtectedData.Unprotect(Convert.FromBase64String(data), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser))
+	End Function
 
 	Sub pwkiokudel(ByVal no As String)
 		Dim reg2 As Microsoft.Win32.RegistryKey
@@ -1038,7 +1046,7 @@ Partial Public Class MainForm
 		statusStrip1.Update()
 		bakupproed = True
 		If ixnono.regtool.strregread("Software\ixnono\encform", "rest", _registration.rl("Software\ixnono\encform", "rest", "", False, False)) <> "" Then
-			restpw = System.Text.Encoding.UTF8.GetString(System.Security.Cryptography.ProtectedData.Unprotect(Convert.FromBase64String(ixnono.regtool.strregread("Software\ixnono\encform", "repw", _registration.rl("Software\ixnono\encform", "repw", "", False, False))), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser))
+			restpw = unprotectkey(ixnono.regtool.strregread("Software\ixnono\encform", "repw", _registration.rl("Software\ixnono\encform", "repw", "", False, False)))
 			Dim restonly As Boolean = ixnono.regtool.strregread("Software\ixnono\encform", "krest", _registration.rl("Software\ixnono\encform", "krest", False, False, False))
 			tl.Text &= "完了"
 			statusStrip1.Update()
@@ -1060,8 +1068,8 @@ Partial Public Class MainForm
 			For i As Integer = 0 To 16
 				rd.GetBytes(rb)
 				restpw &= list.Substring(CInt(BitConverter.ToUInt32(rb, 0) Mod CUInt(list.Length - 1)), 1)
-				ixnono.regtool.strregset("Software\ixnono\encform", "repw", Convert.ToBase64String(System.Security.Cryptography.ProtectedData.Protect(System.Text.Encoding.UTF8.GetBytes(restpw), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser)))
 			Next
+			ixnono.regtool.strregset("Software\ixnono\encform", "repw", protectkey(restpw))
 		End If
 		abt.Enabled = bt
 		tl.Text &= "完了"
