@@ -1825,7 +1825,7 @@ Partial Public Class MainForm
 				menuStrip1.Visible = False
 				mb = False
 			End If
-			ToolStripManager2.SaveSettings(Me, "ixnono.encform.mainform")
+			ToolStripManager.SaveSettings(Me, "ixnono.encform.mainform")
 		End If
 		tl.Text &= "完了"
 	End Sub
@@ -1848,7 +1848,7 @@ Partial Public Class MainForm
 		tsp1.Join(menuStrip1)
 		tsp1.Join(toolStrip1)
 		Try
-			ToolStripManager2.LoadSettings(Me, "ixnono.encform.mainform")
+			ToolStripManager.LoadSettings(Me, "ixnono.encform.mainform")
 		Catch
 		End Try
 		If tsp1.Contains(menuStrip1) Or menuStrip1.GetContainerControl Is Nothing Then
