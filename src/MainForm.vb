@@ -1318,7 +1318,7 @@ Partial Public Class MainForm
 		If Base64SelectionForm._openEncodeDialog.ShowDialog() = DialogResult.Cancel Then
 			Return
 		End If
-		Dim resultq As DialogResult = Base64SelectionForm.showdialog2()
+		Dim resultq As DialogResult = Base64SelectionForm.ShowDialog()
 		Dim md5h As String = ixnono.enc.GetMD5Hash("")
 		tl.Text = "Base64にエンコード中..."
 		statusStrip1.Update()
@@ -1346,7 +1346,7 @@ Partial Public Class MainForm
 		If Base64SelectionForm._saveDecodeDialog.ShowDialog() = DialogResult.Cancel Then
 			Return
 		End If
-		Dim resultq As DialogResult = Base64SelectionForm.showdialog2()
+		Dim resultq As DialogResult = Base64SelectionForm.ShowDialog()
 		Dim md5h As String = ixnono.enc.GetMD5Hash("")
 		Dim Pww As String = My.Computer.FileSystem.GetTempFileName()
 		tl.Text = "Base64デコード中..."
@@ -1425,7 +1425,7 @@ Partial Public Class MainForm
 		If Base64SelectionForm._saveDecodeDialog.ShowDialog() = DialogResult.Cancel Then
 			Return
 		End If
-		Dim resultq As DialogResult = Base64SelectionForm.showdialog2()
+		Dim resultq As DialogResult = Base64SelectionForm.ShowDialog()
 		Dim md5h As String = ixnono.enc.GetMD5Hash("")
 		Dim Pww As String = My.Computer.FileSystem.GetTempFileName()
 		tl.Text = "Base64デコード中..."
