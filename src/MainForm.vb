@@ -179,18 +179,18 @@ Partial Public Class MainForm
 		If nokiokuuse = False Then
 			kioku.label1.Text = prn
 			kioku.md5k = retmd5
-			Dim bbbn As DialogResult = kioku.ShowDialog()
-			If bbbn = DialogResult.Abort Then
+			Dim kiokuresult As DialogResult = kioku.ShowDialog()
+			If kiokuresult = DialogResult.Abort Then
 				Return Nothing
-			ElseIf bbbn <> DialogResult.Cancel Then
+			ElseIf kiokuresult <> DialogResult.Cancel Then
 				PromptPassword = kioku.keyx
 				passreq.Dispose()
 				Return PromptPassword
 			End If
 		End If
 		passinput.label1.Text = prn
-		Dim hrfu As DialogResult = passinput.ShowDialog()
-		If hrfu = DialogResult.Cancel Then
+		Dim inputresult As DialogResult = passinput.ShowDialog()
+		If inputresult = DialogResult.Cancel Then
 			PromptPassword = Nothing
 			passinput.Dispose()
 			Return noti
@@ -208,18 +208,18 @@ Partial Public Class MainForm
 		If nokiokuuse = False Then
 			kioku.label1.Text = prn
 			kioku.md5k = retmd5
-			Dim bbbn As DialogResult = kioku.ShowDialog()
-			If bbbn = DialogResult.Abort Then
+			Dim kiokuresult As DialogResult = kioku.ShowDialog()
+			If kiokuresult = DialogResult.Abort Then
 				Return Nothing
-			ElseIf bbbn <> DialogResult.Cancel Then
+			ElseIf kiokuresult <> DialogResult.Cancel Then
 				PromptPasswordCheck = kioku.keyx
 				passreq.Dispose()
 				Return PromptPasswordCheck
 			End If
 		End If
 		passreq.mmsg.Text = prn
-		Dim hrfu As DialogResult = passreq.ShowDialog()
-		If hrfu = DialogResult.Cancel Then
+		Dim inputresult As DialogResult = passreq.ShowDialog()
+		If inputresult = DialogResult.Cancel Then
 			PromptPasswordCheck = Nothing
 			passreq.Dispose()
 			Return noti
@@ -360,9 +360,9 @@ Partial Public Class MainForm
 		If textopen.ShowDialog() = DialogResult.Cancel Then
 			Return
 		End If
-		Dim nottm As Boolean = True
+		Dim aes As Boolean = True
 		If textopen.FilterIndex = 3 Then
-			nottm = False
+			aes = False
 		End If
 		tl.Text = "ファイルを開いています..."
 		statusStrip1.Update()
@@ -374,10 +374,10 @@ Partial Public Class MainForm
 				Return
 			End If
 			Try
-				ixnono.enc.DecryptFile(textopen.FileName, tempfilename, passwordx, nottm)
+				ixnono.enc.DecryptFile(textopen.FileName, tempfilename, passwordx, aes)
 			Catch ex As System.Security.Cryptography.CryptographicException
 				ixnono.mb.sharedclass.msgboxex("パスワードが違います", "ファイルを開けませんでした。パスワードが間違っているか、ファイルが壊れています。", "エラー", MessageBoxIcon.Error)
-				irekoop(nottm)
+				irekoop(aes)
 				tl.Text = ""
 				Return
 			End Try
@@ -393,7 +393,7 @@ Partial Public Class MainForm
 			Catch ex As System.ArgumentException
 				nobackup = False
 				ixnono.mb.sharedclass.msgboxex("パスワードが違います", "ファイルを開けませんでした。パスワードが間違っているか、ファイルが壊れています。", "エラー", MessageBoxIcon.Error)
-				irekoop(nottm)
+				irekoop(aes)
 			End Try
 		Else
 			Try
@@ -980,9 +980,9 @@ Partial Public Class MainForm
 		If My.Application.CommandLineArgs.Count >= 1 Then
 			tl.Text = "ファイルを開いています..."
 			statusStrip1.Update()
-			Dim tnff As Boolean = False
+			Dim modDO As Boolean = False
 			If My.Application.CommandLineArgs.Count = 1 And UseDO = True Then
-				tnff = True
+				modDO = True
 			End If
 			For Each f As String In My.Application.CommandLineArgs
 				If My.Computer.FileSystem.FileExists(f) Then
@@ -1004,9 +1004,9 @@ Partial Public Class MainForm
 					ElseIf f.EndsWith(".aen") Then
 						Call Me.Hide()
 						Call Me.Focus()
-						decfile(True, f, tnff)
-						notfile = Not (tnff)
-						decfilee = tnff
+						decfile(True, f, modDO)
+						notfile = Not (modDO)
+						decfilee = modDO
 						If DOng = True Then
 							decfilee = False
 							notfile = True
@@ -1128,16 +1128,16 @@ Partial Public Class MainForm
 	'##########DOシステム
 	Sub DOpen(ByVal file As String)
 		nI1.Visible = True
-		Dim tNp5 As String = file.Substring(0, dencopen.FileName.Length - 4)
-		Dim tNp6 As Integer = tNp5.LastIndexOf(".")
-		Dim tNp7 As String = ""
-		If tNp6 <> -1 Then
-			tNp7 = tNp5.Substring(tNp6)
+		Dim orgname As String = file.Substring(0, dencopen.FileName.Length - 4)
+		Dim extpos As Integer = orgname.LastIndexOf(".")
+		Dim ext As String = ""
+		If extpos <> -1 Then
+			ext = orgname.Substring(extpos)
 		End If
 		DOfile = file
 		DOtf = My.Computer.FileSystem.GetTempFileName()
 		My.Computer.FileSystem.DeleteFile(DOtf)
-		DOtf &= tNp7
+		DOtf &= ext
 		For i As Integer = 1 To 3 Step +1
 			DOpass = PromptPasswordCheck(file & "を開くためのパスワードを入力してください。", True)
 			If DOpass = Nothing Then
@@ -1348,7 +1348,7 @@ Partial Public Class MainForm
 		End If
 		Dim resultq As DialogResult = Base64SelectionForm.ShowDialog()
 		Dim md5h As String = ixnono.enc.GetMD5Hash("")
-		Dim Pww As String = My.Computer.FileSystem.GetTempFileName()
+		Dim trialfile As String = My.Computer.FileSystem.GetTempFileName()
 		tl.Text = "Base64デコード中..."
 		statusStrip1.Update()
 		If resultq = DialogResult.Yes Then
@@ -1356,15 +1356,15 @@ Partial Public Class MainForm
 				My.Computer.FileSystem.WriteAllBytes(tempfilename, Convert.FromBase64String(richTextBox1.Text), False)
 			Catch ex As System.FormatException
 				ixnono.mb.sharedclass.msgboxex("Base64でないデータ", "入力されたデータはBase64ではありません。" & vbCrLf & "入力したデータをお確かめの上、もう1度やり直してください。", "ERROR", MessageBoxIcon.Error)
-				alldelete(Pww, rk, zk)
+				alldelete(trialfile, rk, zk)
 				tl.Text &= "失敗"
 				Return
 			End Try
 			Try
 				Try
-					ixnono.enc.DecryptFile(tempfilename, Pww, md5h, True)
+					ixnono.enc.DecryptFile(tempfilename, trialfile, md5h, True)
 				Catch ex As System.Security.Cryptography.CryptographicException
-					ixnono.enc.DecryptFile(tempfilename, Pww, md5h, False)
+					ixnono.enc.DecryptFile(tempfilename, trialfile, md5h, False)
 				End Try
 			Catch ex As System.Security.Cryptography.CryptographicException
 				For i As Integer = 1 To 3
@@ -1372,16 +1372,16 @@ Partial Public Class MainForm
 						md5h = PromptPasswordCheck("パスワードが設定されています。入力してください。", True)
 					End If
 					If md5h = Nothing Then
-						My.Computer.FileSystem.DeleteFile(Pww)
+						My.Computer.FileSystem.DeleteFile(trialfile)
 						Return
 					End If
 					Try
 						If converted = False Then
 							My.Computer.FileSystem.WriteAllBytes(tempfilename, Convert.FromBase64String(richTextBox1.Text), False)
 							Try
-								ixnono.enc.DecryptFile(tempfilename, Pww, md5h, True)
+								ixnono.enc.DecryptFile(tempfilename, trialfile, md5h, True)
 							Catch ex3 As System.Security.Cryptography.CryptographicException
-								ixnono.enc.DecryptFile(tempfilename, Pww, md5h, False)
+								ixnono.enc.DecryptFile(tempfilename, trialfile, md5h, False)
 							End Try
 							converted = True
 						End If
@@ -1391,7 +1391,7 @@ Partial Public Class MainForm
 					End Try
 				Next
 				If converted = False Then
-					alldelete(Pww, rk, zk)
+					alldelete(trialfile, rk, zk)
 					tl.Text = "パスワードを規定回数間違えたため処理を中止しました。"
 					Return
 				End If
@@ -1404,12 +1404,12 @@ Partial Public Class MainForm
 			Catch ex As System.FormatException
 				ixnono.mb.sharedclass.msgboxex("Base64でないデータが入力されました。", "入力されたデータはBase64ではありません。" & vbCrLf & "入力したデータをお確かめの上、もう1度やり直してください。", "ERROR", MessageBoxIcon.Error)
 				tl.Text &= "失敗"
-				alldelete(Pww, rk, zk)
+				alldelete(trialfile, rk, zk)
 				Return
 			End Try
 		End If
 		tl.Text &= "完了"
-		alldelete(Pww, rk, zk)
+		alldelete(trialfile, rk, zk)
 	End Sub
 
 	Sub クリックボードにあるテキストをデコードCToolStripMenuItemClick(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -1427,7 +1427,7 @@ Partial Public Class MainForm
 		End If
 		Dim resultq As DialogResult = Base64SelectionForm.ShowDialog()
 		Dim md5h As String = ixnono.enc.GetMD5Hash("")
-		Dim Pww As String = My.Computer.FileSystem.GetTempFileName()
+		Dim trialfile As String = My.Computer.FileSystem.GetTempFileName()
 		tl.Text = "Base64デコード中..."
 		statusStrip1.Update()
 		If resultq = DialogResult.Yes Then
@@ -1435,15 +1435,15 @@ Partial Public Class MainForm
 				My.Computer.FileSystem.WriteAllBytes(tempfilename, Convert.FromBase64String(My.Computer.Clipboard.GetText()), False)
 			Catch ex As System.FormatException
 				ixnono.mb.sharedclass.msgboxex("Base64でないデータ", "入力されたデータはBase64ではありません。" & vbCrLf & "入力したデータをお確かめの上、もう1度やり直してください。", "ERROR", MessageBoxIcon.Error)
-				alldelete(Pww, rk, zk)
+				alldelete(trialfile, rk, zk)
 				tl.Text &= "失敗"
 				Return
 			End Try
 			Try
 				Try
-					ixnono.enc.DecryptFile(tempfilename, Pww, md5h, True)
+					ixnono.enc.DecryptFile(tempfilename, trialfile, md5h, True)
 				Catch ex As System.Security.Cryptography.CryptographicException
-					ixnono.enc.DecryptFile(tempfilename, Pww, md5h, False)
+					ixnono.enc.DecryptFile(tempfilename, trialfile, md5h, False)
 				End Try
 			Catch ex As System.Security.Cryptography.CryptographicException
 				For i As Integer = 1 To 3
@@ -1451,16 +1451,16 @@ Partial Public Class MainForm
 						md5h = PromptPasswordCheck("パスワードが設定されています。入力してください。", True)
 					End If
 					If md5h = Nothing Then
-						My.Computer.FileSystem.DeleteFile(Pww)
+						My.Computer.FileSystem.DeleteFile(trialfile)
 						Return
 					End If
 					Try
 						If converted = False Then
 							My.Computer.FileSystem.WriteAllBytes(tempfilename, Convert.FromBase64String(My.Computer.Clipboard.GetText()), False)
 							Try
-								ixnono.enc.DecryptFile(tempfilename, Pww, md5h, True)
+								ixnono.enc.DecryptFile(tempfilename, trialfile, md5h, True)
 							Catch ex3 As System.Security.Cryptography.CryptographicException
-								ixnono.enc.DecryptFile(tempfilename, Pww, md5h, False)
+								ixnono.enc.DecryptFile(tempfilename, trialfile, md5h, False)
 							End Try
 							converted = True
 						End If
@@ -1470,7 +1470,7 @@ Partial Public Class MainForm
 					End Try
 				Next
 				If converted = False Then
-					alldelete(Pww, rk, zk)
+					alldelete(trialfile, rk, zk)
 					tl.Text = "パスワードを規定回数間違えたため処理を中止しました。"
 					Return
 				End If
@@ -1482,12 +1482,12 @@ Partial Public Class MainForm
 				My.Computer.FileSystem.WriteAllBytes(Base64SelectionForm._saveDecodeDialog.FileName, Convert.FromBase64String(My.Computer.Clipboard.GetText()), False)
 			Catch ex As System.FormatException
 				ixnono.mb.sharedclass.msgboxex("Base64でないデータが入力されました。", "入力されたデータはBase64ではありません。" & vbCrLf & "入力したデータをお確かめの上、もう1度やり直してください。", "ERROR", MessageBoxIcon.Error)
-				alldelete(Pww, rk, zk)
+				alldelete(trialfile, rk, zk)
 				tl.Text &= "失敗"
 				Return
 			End Try
 		End If
-		alldelete(Pww, rk, zk)
+		alldelete(trialfile, rk, zk)
 		tl.Text &= "完了"
 	End Sub
 
@@ -1933,16 +1933,16 @@ Partial Public Class MainForm
 	End Sub
 
 	Sub SecureDeleteDialogShow()
-		Dim kd1 As New SecureDeleteDialog
-		kd1.rka.Value = rk
-		kd1.zka.Value = zk
-		If kd1.ShowDialog = DialogResult.OK Then
-			Dim re23 As DialogResult = ixnono.mb.sharedclass.msgboxex("ファイルの完全削除", "警告:" & kd1.textBox1.Text & "を完全削除しようとしています。" & vbCrLf & _
+		Dim deldialog As New SecureDeleteDialog
+		deldialog.rka.Value = rk
+		deldialog.zka.Value = zk
+		If deldialog.ShowDialog = DialogResult.OK Then
+			Dim confirm As DialogResult = ixnono.mb.sharedclass.msgboxex("ファイルの完全削除", "警告:" & deldialog.textBox1.Text & "を完全削除しようとしています。" & vbCrLf & _
 												   "この操作は元に戻せません。" & vbCrLf & _
 												   "本当に実行してもよろしいですか?", "確認", _
 												   MessageBoxIcon.Question, MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button2)
-			If re23 = DialogResult.Yes Then
-				alldelete(kd1.textBox1.Text, kd1.rka.Value, kd1.zka.Value, True, kd1.checkBox2.Checked)
+			If confirm = DialogResult.Yes Then
+				alldelete(deldialog.textBox1.Text, deldialog.rka.Value, deldialog.zka.Value, True, deldialog.checkBox2.Checked)
 			End If
 		End If
 	End Sub
