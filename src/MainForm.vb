@@ -100,7 +100,7 @@ Partial Public Class MainForm
 			Case ixnono.sy.exret.Terminate
 				norestdel = True
 				e.ExitApplication = True
-				expc += -1
+				expc -= 1
 				If expc = 0 Then
 					End
 				End If
@@ -278,7 +278,7 @@ Partial Public Class MainForm
 				If Checkdel = True Then
 					back = My.Computer.FileSystem.ReadAllBytes(file)
 					If Convert.ToBase64String(txtbj) <> Convert.ToBase64String(back) Then
-						i += -1
+						i -= 1
 						tl.Text &= "確認に失敗しました。再試行します..."
 						statusStrip1.Update()
 					End If
@@ -294,7 +294,7 @@ Partial Public Class MainForm
 				If Checkdel = True Then
 					back = My.Computer.FileSystem.ReadAllBytes(file)
 					If Convert.ToBase64String(txtbj) <> Convert.ToBase64String(back) Then
-						i2 += -1
+						i2 -= 1
 						tl.Text &= "確認に失敗しました。再試行します..."
 						statusStrip1.Update()
 					End If
@@ -414,7 +414,7 @@ Partial Public Class MainForm
 	End Sub
 
 	Sub irekoop(ByVal aes As Boolean)
-		nokori += -1
+		nokori -= 1
 		If nokori < 0 Then
 			tl.Text = "パスワードを規定回数間違えたため、処理を中止しました。"
 			Return
@@ -596,7 +596,7 @@ Partial Public Class MainForm
 	Sub DecryptDocument(ByVal aes As Boolean)
 		tl.Text = "ファイルを複合化しています..."
 		statusStrip1.Update()
-		nokori += -1
+		nokori -= 1
 		If nokori < 0 Then
 			tl.Text = "パスワードを規定回数間違えたため処理を中止しました。"
 			Return
@@ -1138,7 +1138,7 @@ Partial Public Class MainForm
 		DOtf = My.Computer.FileSystem.GetTempFileName()
 		My.Computer.FileSystem.DeleteFile(DOtf)
 		DOtf &= ext
-		For i As Integer = 1 To 3 Step +1
+		For i As Integer = 1 To 3
 			DOpass = PromptPasswordCheck(file & "を開くためのパスワードを入力してください。", True)
 			If DOpass = Nothing Then
 				DOng = True
@@ -1954,7 +1954,7 @@ Partial Public Class MainForm
 
 	Sub LogOffTTick(ByVal sender As Object, ByVal e As System.EventArgs)
 		If ltp = True Then
-			ltz += -1
+			ltz -= 1
 			If ltz <= 0 Then
 				mkey = ""
 				_masterKeyIssued = False
