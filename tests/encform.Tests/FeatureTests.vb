@@ -1,5 +1,5 @@
-' One test a job of shared/jobs.md, through MainForm as the program starts it.
-Public Class JobTests
+' One test for each thing a user does with encform, through MainForm as the program starts it.
+Public Class FeatureTests
 	Public Shared Function Encrypt(name As String, content As String, pw As String, Optional aes As Boolean = True) As String
 		Dim p As String = Harness.File(name)
 		ixnono.enc.EncryptFile(Harness.File(name & ".plain", content), p, ixnono.enc.GetMD5Hash(pw), aes)
@@ -13,7 +13,7 @@ Public Class JobTests
 	End Function
 
 	<Fact>
-	Public Sub Job01_StartAsksTheAgreementOnceAndReachesEncformStarted()
+	Public Sub StartAsksTheAgreementOnceAndReachesEncformStarted()
 		Dim machine As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\ixnono\encform_Reg")
 		machine.DeleteValue("lidou", False)
 		Using h As New Harness()
@@ -29,7 +29,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job02_NewAsksAboutUnsavedChanges()
+	Public Sub NewAsksAboutUnsavedChanges()
 		Using h As New Harness()
 			h.Started()
 			h.SetText("draft")
@@ -51,7 +51,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job03_OpensPlainText()
+	Public Sub OpensPlainText()
 		Using h As New Harness()
 			h.Started()
 			Dim p As String = Harness.File("note.txt", "こんにちは")
@@ -64,7 +64,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job04_OpensEncryptedTextWithItsPassword()
+	Public Sub OpensEncryptedTextWithItsPassword()
 		Using h As New Harness()
 			h.Started()
 			Dim p As String = Encrypt("secret.aet", "秘密の文章", "pw")
@@ -77,7 +77,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job05_SavesPlainThenEncrypted()
+	Public Sub SavesPlainThenEncrypted()
 		Using h As New Harness()
 			h.Started()
 			h.SetText("saved text")
@@ -97,7 +97,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job06_EncryptsAnyFile()
+	Public Sub EncryptsAnyFile()
 		Using h As New Harness()
 			h.Started()
 			Dim src As String = Harness.File("data.bin", "payload")
@@ -112,7 +112,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job07_DecryptsAnAenFile()
+	Public Sub DecryptsAnAenFile()
 		Using h As New Harness()
 			h.Started()
 			Dim aen As String = Encrypt("data.aen", "payload", "pw")
@@ -130,7 +130,7 @@ Public Class JobTests
 	<Theory>
 	<InlineData("base64ToolStripMenuItem")>
 	<InlineData("クリックボードにあるテキストをデコードCToolStripMenuItem")>
-	Public Sub Job08And10_LicensedBase64StopsAtTheLicence(item As String)
+	Public Sub LicensedBase64StopsAtTheLicence(item As String)
 		Using h As New Harness()
 			h.Started()
 			Dim ar As IAsyncResult = h.Click(item)
@@ -140,7 +140,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job09_DecodesEncryptedAndPlainBase64FromTheDocument()
+	Public Sub DecodesEncryptedAndPlainBase64FromTheDocument()
 		Using h As New Harness()
 			h.Started()
 			h.SetText(Convert.ToBase64String(File.ReadAllBytes(Encrypt("orig.aen", "original bytes", "pw"))))
@@ -164,7 +164,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job11_EditsThroughMenuToolbarAndContextMenu()
+	Public Sub EditsThroughMenuToolbarAndContextMenu()
 		Using h As New Harness()
 			h.Started()
 			h.SetText("abc")
@@ -184,7 +184,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job12_DeleteIsNotImplementedButOffersTheEgg()
+	Public Sub DeleteIsNotImplementedButOffersTheEgg()
 		Using h As New Harness()
 			h.Started()
 			h.SetText("x")
@@ -200,7 +200,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job13_ShowsAndHidesBars()
+	Public Sub ShowsAndHidesBars()
 		Harness.Reset()
 		ixnono.regtool.strregset("Software\ixnono\encform", "alon", True)
 		Using h As New Harness(True)
@@ -224,7 +224,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job14_SavesAndLoadsTheToolbarLayout()
+	Public Sub SavesAndLoadsTheToolbarLayout()
 		Using h As New Harness()
 			h.Started()
 			h.Finish(h.Click("ツールバー情報保存SToolStripMenuItem"))
@@ -238,7 +238,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job15_GeneratesAPassword()
+	Public Sub GeneratesAPassword()
 		Using h As New Harness()
 			h.Started()
 			Dim pw As String = Nothing
@@ -255,7 +255,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job16_SecureDeleteLeavesNoFile()
+	Public Sub SecureDeleteLeavesNoFile()
 		Using h As New Harness()
 			h.Started()
 			Dim victim As String = Harness.File("victim.txt", "confidential")
@@ -274,7 +274,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job17_SettingsAreAppliedAtOnce()
+	Public Sub SettingsAreAppliedAtOnce()
 		Using h As New Harness()
 			h.Started()
 			Dim ar As IAsyncResult = h.Click("オプションOToolStripMenuItem")
@@ -305,7 +305,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job18_RegistrationIsRefused()
+	Public Sub RegistrationIsRefused()
 		Using h As New Harness()
 			h.Started()
 			Dim ar As IAsyncResult = h.Click("バージョン情報AToolStripMenuItem")
@@ -322,7 +322,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job19_LicensedToolsStayHidden()
+	Public Sub LicensedToolsStayHidden()
 		Using h As New Harness()
 			h.Started()
 			h.Do_("ツールTToolStripMenuItemDropDownOpening", h.UI(Function() h.Field("ツールTToolStripMenuItem")), EventArgs.Empty)
@@ -334,7 +334,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job20_ShowsReadmeAndAboutOfTheRunningProgram()
+	Public Sub ShowsReadmeAndAboutOfTheRunningProgram()
 		' The program reads both beside itself: here the test host runs it, so its readme goes there for the test.
 		Dim entry As Assembly = Assembly.GetEntryAssembly()
 		Dim readme As String = Path.Combine(Path.GetDirectoryName(entry.Location), "readme.txt")
@@ -359,7 +359,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job21_RemembersAPasswordBehindTheMasterKey()
+	Public Sub RemembersAPasswordBehindTheMasterKey()
 		Using h As New Harness()
 			h.Started()
 			Dim aet As String = Encrypt("memo.aet", "覚えた", "pw")
@@ -383,7 +383,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job22_CrashBackupIsRestoredAtTheNextStart()
+	Public Sub CrashBackupIsRestoredAtTheNextStart()
 		Using h As New Harness()
 			h.Started()
 			h.SetText("unsaved work")
@@ -401,7 +401,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job23_CommandLineOpensAnEncryptedText()
+	Public Sub CommandLineOpensAnEncryptedText()
 		Dim aet As String = Encrypt("cmd.aet", "command line", "pw")
 		Using h As New Harness(aet)
 			h.Password(Of encform.passreq)("pw")
@@ -411,7 +411,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job24_DoSystemStopsAtTheLicence()
+	Public Sub DoSystemStopsAtTheLicence()
 		Dim aen As String = Encrypt("do.aen", "do", "pw")
 		Harness.Reset()
 		ixnono.regtool.strregset("Software\ixnono\encform", "useDO", True)
@@ -423,7 +423,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job25_CloseAsksToSaveAndWipesTemporaryFiles()
+	Public Sub CloseAsksToSaveAndWipesTemporaryFiles()
 		Using h As New Harness()
 			h.Started()
 			h.SetText("unsaved")
@@ -438,7 +438,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job26_LinkAsksBeforeOpening()
+	Public Sub LinkAsksBeforeOpening()
 		Using h As New Harness()
 			h.Started()
 			Dim ar As IAsyncResult = h.Begin("RichTextBox1LinkClicked", h.Main, New LinkClickedEventArgs("http://localhost/"))
@@ -448,7 +448,7 @@ Public Class JobTests
 	End Sub
 
 	<Fact>
-	Public Sub Job27_OldVersionNoticeShowsUntilTheSetupIsDone()
+	Public Sub OldVersionNoticeShowsUntilTheSetupIsDone()
 		Dim machine As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\ixnono\encform")
 		machine.SetValue("proid", "old")
 		Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\ixnono\encform_Reg").DeleteValue("AllowOld", False)
