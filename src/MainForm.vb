@@ -82,7 +82,6 @@ Partial Public Class MainForm
 	Public Delegate Function AnimateWindowDelegate(ByVal hWnd As Integer, ByVal dwTime As Integer, ByVal dwFlags As Integer) As Integer
 
 	Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As Integer, ByVal MSG As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
-	Public Declare Function AnimateWindowxyz Lib "user32.dll" Alias "AnimateWindow" (ByVal hWnd As Integer, ByVal dwTime As Integer, ByVal dwFlags As Integer) As Integer
 	Public Declare Function AnimateWindow Lib "user32.dll" (ByVal hWnd As Integer, ByVal dwTime As Integer, ByVal dwFlags As Integer) As Integer
 
 	Public Sub New()
@@ -1987,7 +1986,7 @@ Partial Public Class MainForm
 	End Sub
 
 	Function AnimateWindowCallback(ByVal hWnd As Integer, ByVal dwTime As Integer, ByVal dwFlags As Integer) As Integer
-		Return AnimateWindowxyz(hWnd, dwTime, dwFlags)
+		Return AnimateWindow(hWnd, dwTime, dwFlags)
 	End Function
 
 	Sub OpenMenu2(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
@@ -2019,7 +2018,7 @@ Partial Public Class MainForm
 	Sub OpenMenu(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
 		If uan Then
 			Me.Update()
-			AnimateWindowxyz(CType(sender, ToolStripDropDown).Handle, 200, kan)
+			AnimateWindow(CType(sender, ToolStripDropDown).Handle, 200, kan)
 			Me.Focus()
 		End If
 	End Sub
