@@ -1044,7 +1044,8 @@ Partial Public Class MainForm
 		tl.Text = "バックアップファイルを確認しています..."
 		statusStrip1.Update()
 		bakupproed = True
-		If ixnono.regtool.strregread("Software\ixnono\encform", "rest", _registration.rl("Software\ixnono\encform", "rest", "", False, False)) <> "" Then
+		Dim restpath As String = ixnono.regtool.strregread("Software\ixnono\encform", "rest", _registration.rl("Software\ixnono\encform", "rest", "", False, False))
+		If restpath <> "" Then
 			restpw = unprotectkey(ixnono.regtool.strregread("Software\ixnono\encform", "repw", _registration.rl("Software\ixnono\encform", "repw", "", False, False)))
 			Dim restonly As Boolean = ixnono.regtool.strregread("Software\ixnono\encform", "krest", _registration.rl("Software\ixnono\encform", "krest", False, False, False))
 			tl.Text &= "完了"
@@ -1053,11 +1054,11 @@ Partial Public Class MainForm
 			"バックアップの復元", MessageBoxIcon.Question, MessageBoxButtons.YesNo) = DialogResult.Yes Then
 				tl.Text = "バックアップファイルを開いています..."
 				statusStrip1.Update()
-				ixnono.enc.DecryptFile(ixnono.regtool.strregread("Software\ixnono\encform", "rest", _registration.rl("Software\ixnono\encform", "rest", "", False, False)), tempfilename, restpw, True)
+				ixnono.enc.DecryptFile(restpath, tempfilename, restpw, True)
 				richTextBox1.LoadFile(tempfilename)
 				ixnono.regtool.strregset("Software\ixnono\encform", "krest", False)
 			End If
-			alldelete(ixnono.regtool.strregread("Software\ixnono\encform", "rest", _registration.rl("Software\ixnono\encform", "rest", "", False, False)), rk, zk)
+			alldelete(restpath, rk, zk)
 			ixnono.regtool.strregset("Software\ixnono\encform", "rest", "")
 		Else
 			tl.Text = "バックアップファイルを保護するための秘密鍵を作成しています..."
