@@ -2038,16 +2038,7 @@ Partial Public Class MainForm
 	End Sub
 
 	Sub MenuSBOpening(ByVal sender As Object, ByVal e As System.EventArgs)
-		If CType(sender, ToolStripDropDownItem).DropDown.Created = False Then
-			CType(sender, ToolStripDropDownItem).DropDown.CreateControl()
-		End If
-		RemoveHandler CType(sender, ToolStripDropDownItem).DropDown.Opening, AddressOf OpenMenu2
-		RemoveHandler CType(sender, ToolStripDropDownItem).DropDown.Opening, AddressOf OpenMenu
-		If useN Then
-			AddHandler CType(sender, ToolStripDropDownItem).DropDown.Opening, AddressOf OpenMenu2
-		Else
-			AddHandler CType(sender, ToolStripDropDownItem).DropDown.Opening, AddressOf OpenMenu
-		End If
+		Call Me.MenuIOpening(sender, e)
 	End Sub
 
 	Sub MainFormShown(ByVal sender As Object, ByVal e As System.EventArgs)
